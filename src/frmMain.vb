@@ -3,9 +3,9 @@ Option Explicit On
 Public Class frmMain
     Dim iCountLibraries As Integer = 0
     ''' <summary>
-    ''' Must end with a backslash, because DoShowCurrentItem appends the library name directly.
+    ''' Must end with a separator, because DoShowCurrentItem appends the library name directly.
     ''' </summary>
-    Dim sPath As String = "c:\AMPS\MediaManager\data2010\"
+    Dim sPath As String = My.Settings.DataPath
     Dim sFullPath As String = ""
     Dim sCurrentPath As String = ""
     Dim sCurrent As String = ""
@@ -15,7 +15,7 @@ Public Class frmMain
         Dim sData As String = ""
         Dim XMLPath As String = ""
 
-        XMLPath = IO.Path.Combine("C:\AMPS\XML", "AMPSmm.xml")
+        XMLPath = IO.Path.Combine(My.Settings.XMLFolder, "AMPSmm.xml")
 
         iniLibrary = New XMLINI(XMLPath)
 
@@ -115,8 +115,8 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Example: "c:\data\Rock.mdb" gives "Rock". A name without a backslash keeps everything before
-    ''' the extension; input under four characters throws.
+    ''' Example: "c:\data\Rock.mdb" or "/data/Rock.mdb" gives "Rock". A name without a backslash or
+    ''' slash keeps everything before the extension; input under four characters throws.
     ''' </summary>
     Function TrimFSOName(fullpath As String) As String
         ' Given a full path to a file, extract the filename only
@@ -124,7 +124,7 @@ Public Class frmMain
 
         Dim sTrim As String = fullpath
         sTrim = sTrim.Remove(sTrim.Length - 4)
-        sTrim = sTrim.Remove(0, sTrim.LastIndexOf("\") + 1)
+        sTrim = sTrim.Remove(0, sTrim.LastIndexOfAny({"\"c, "/"c}) + 1)
         Return sTrim
     End Function
 
