@@ -49,6 +49,30 @@ Public Class frmMainTests
     End Sub
 
     <Fact>
+    Public Sub StartPreselectsNothingWhenAMPSmmXmlNamesALibraryThatIsGone()
+        Dim ini As New mmLaunch.XMLINI(sXML)
+        ini.SaveSetting("General", "AccessPath", sData & "Gone.mdb")
+        ini.Commit()
+
+        Using form = Start()
+            Assert.Null(form.lstFiles.SelectedItem)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub OKSavesTheChosenLibraryIntoAMPSmmXml()
+        Using form = Start()
+            form.lstFiles.SelectedItem = "Jazz"
+            ' OK's work without its End, which would stop the test run.
+            GetType(mmLaunch.frmMain).GetMethod("LaunchDatabase", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form, {sData & "Jazz.mdb"})
+        End Using
+
+        Dim ini As New mmLaunch.XMLINI(sXML)
+        Assert.Equal(sData & "Jazz.mdb", ini.GetSetting("General/AccessPath", ""))
+        Assert.Equal("Jazz", ini.GetSetting("General/Database", ""))
+    End Sub
+
+    <Fact>
     Public Sub SelectShowsTheTrackCountOrADataError()
         Using form = Start()
             For Each expected In {({"Empty", "0 tracks in library."}), ({"Jazz", "1 track in library."}),
