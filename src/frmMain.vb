@@ -12,7 +12,6 @@ Public Class frmMain
     Dim sDefault As String = ""
 
     Private Sub PrepareINI()
-        Dim sData As String = ""
         Dim XMLPath As String = ""
 
         XMLPath = IO.Path.Combine(My.Settings.XMLFolder, "AMPSmm.xml")
@@ -86,19 +85,15 @@ Public Class frmMain
         ' Populate the ListBox with the filenames of all Access database files
         ' in the specified folder.
 
-        Dim path As String = myPath
-
-        If IO.Directory.Exists(path) = False Then
+        If IO.Directory.Exists(myPath) = False Then
             MsgBox("Open AMPSmm first and create one or more media libraries.", MsgBoxStyle.OkOnly, "Critical Error - No Data Directory Found")
             End
         End If
 
-        Dim folder = path
-
         lstFiles.Items.Clear()
         iCountLibraries = 0
 
-        For Each file As String In My.Computer.FileSystem.GetFiles(folder, FileIO.SearchOption.SearchTopLevelOnly, "*.mdb")
+        For Each file As String In My.Computer.FileSystem.GetFiles(myPath, FileIO.SearchOption.SearchTopLevelOnly, "*.mdb")
             lstFiles.Items.Add(TrimFSOName(file))
             iCountLibraries = iCountLibraries + 1
         Next
