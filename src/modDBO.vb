@@ -20,9 +20,7 @@ Module modDBO
         ' -1.
         DBConn1.Open()
 
-        Dim DBComm As OleDbCommand = New OleDbCommand
-
-        DBComm = CType(DBConn1.CreateCommand(), OleDbCommand)
+        Dim DBComm As OleDbCommand = CType(DBConn1.CreateCommand(), OleDbCommand)
 
         Try  ' If the file is locked because someone else has it opened, this will fail.
             DBComm.CommandText = "select count(*) from MyMedia"
