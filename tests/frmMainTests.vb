@@ -1,5 +1,5 @@
 ''' <summary>
-''' The launcher's jobs, through frmMain on a temporary copy of the sample AMPS folder (stubs/AMPS),
+''' What the launcher does, through frmMain on a temporary copy of the sample AMPS folder (stubs/AMPS),
 ''' with the DataPath and XMLFolder settings pointed at that copy.
 ''' </summary>
 Public Class frmMainTests

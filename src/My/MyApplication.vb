@@ -3,7 +3,7 @@ Option Explicit On
 
 Namespace My
 
-    ' The start: with MyType WindowsForms the compiler supplies My.Application and its Main;
+    ' With MyType WindowsForms the compiler supplies My.Application and its Main;
     ' this part names the main form and saves My.Settings on exit.
     Partial Friend Class MyApplication
 
